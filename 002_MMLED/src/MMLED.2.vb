@@ -1,0 +1,4 @@
+Partial Public Class MMLED
+    Inherits System.Windows.Forms.Form
+
+End Class
