@@ -1,0 +1,47 @@
+Imports System.IO
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Reads what the winmm stand-in records: one line per short message, "ms HEX".
+''' </summary>
+Public Module Midi
+    ' Set before the first player opens the device, which reads MIDI_OUT once.
+    Public ReadOnly OutFile As String = StartOut()
+
+    Private Function StartOut() As String
+        Dim F As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("MIDI_OUT", F)
+        Return F
+    End Function
+
+    Private Function Lines() As String()
+        Using S As New FileStream(OutFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), R As New StreamReader(S)
+            Return R.ReadToEnd().Split(New Char() {ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
+
+    ''' <summary>How many messages are recorded so far.</summary>
+    Public Function Mark() As Integer
+        Return Lines().Length
+    End Function
+
+    ''' <summary>The messages after From, once Count of them are there (or 5 s have passed), then
+    ''' after a quiet 100 ms, so that extra messages show up too.</summary>
+    Public Function Sent(ByVal From As Integer, ByVal Count As Integer) As String()
+        Dim Until As Date = Date.Now.AddSeconds(5)
+        While Lines().Length - From < Count AndAlso Date.Now < Until
+            Thread.Sleep(20)
+        End While
+        Thread.Sleep(100)
+        Return Lines().Skip(From).Select(Function(L) L.Split(" "c)(1)).ToArray()
+    End Function
+
+    Public Function NewPlayer() As Squid.MML
+        Dim Ready As String = OutFile
+        Dim P As New Squid.MML
+        P.Tempo = 240
+        Return P
+    End Function
+End Module
