@@ -603,7 +603,7 @@ Public Class MML
             Next
             For i As Integer = 0 To MML.Length - 1
                 Channel = MML(i).Channel
-                bgwPlay(i).RunWorkerAsync(MML(i).MML)
+                bgwPlay(MML(i).Channel).RunWorkerAsync(MML(i).MML)
             Next
             Return True
         End If
@@ -717,15 +717,16 @@ Public Class MML
         Call midiOutShortMsg(HDL, &H703C80)
     End Sub
     ''' <summary>
-    ''' The argument is the tune text given to RunWorkerAsync.
+    ''' The argument is the tune text given to RunWorkerAsync. The tune plays on the channel of
+    ''' the worker that runs it.
     ''' </summary>
     Private Sub BackgroundWorker_DoWork( _
      ByVal sender As Object, _
      ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim MML As String = CType(e.Argument, String)
-        ExecMML(MML)
+        ExecMML(MML, Array.IndexOf(bgwPlay, sender))
     End Sub
-    Private Sub ExecMML(ByVal MML As String)
+    Private Sub ExecMML(ByVal MML As String, ByVal Worker As Integer)
         MML = MML.Replace(vbCrLf, "").Replace(vbLf, "").Replace(" ", "")
         ' Chord names in brackets are matched case-sensitively against ChordName, so aug, dim,
         ' sus, M and m are swapped for placeholder symbols before upper-casing and restored
@@ -738,8 +739,9 @@ Public Class MML
         MML = MML.Replace("~", "aug").Replace("`", "dim").Replace("|", "sus").Replace("$", "M").Replace("%", "m")
         ' Settings are copied into locals when the tune starts, so commands inside a tune do not
         ' change the object's properties for the next Play. Transposition is the exception: "_"
-        ' writes Me.Modulation, and every note reads it from there.
-        Dim Channel As String = Me.Channel.ToString("X") '16進一桁
+        ' writes Me.Modulation, and every note reads it from there. The channel is the worker's
+        ' index, not Me.Channel, which Play may already have moved on to a later tune.
+        Dim Channel As String = Worker.ToString("X") '16進一桁
         Dim Tempo As Integer = Me.Tempo
         Dim Octave As Integer = Me.Octave '音階
         Dim Volume As Integer = Me.Volume 'MIDI音量
