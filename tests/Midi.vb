@@ -35,6 +35,8 @@ Public Module Midi
             Thread.Sleep(20)
         End While
         Thread.Sleep(100)
+        ' A worker counts as busy until its completion reaches the message loop.
+        Application.DoEvents()
         Return Lines().Skip(From).Select(Function(L) L.Split(" "c)(1)).ToArray()
     End Function
 

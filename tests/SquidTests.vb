@@ -26,10 +26,12 @@ Public Class SquidTests
         Dim Err As Integer = -1
         Assert.False(P.Play("", Err))
         Assert.Equal(1, Err)
+        Dim From As Integer = Mark()
         Assert.True(P.Play("L2CC", Err))
         Assert.False(P.Play("D", Err))
         Assert.Equal(2, Err)
         P.StopAll()
+        Sent(From, 2)
     End Sub
 
     <Fact>

@@ -463,7 +463,7 @@ Partial Public Class MMLED
         Temp = ""
 
         ' クリック位置を段の番号に変換
-        y = y \ 17 * 2 - CInt((y Mod 17) > 7)
+        y = (y \ 17) * 2 - CInt((y Mod 17) > 7)
 
         ' y now holds a step index. Each 17-pixel band gives two steps: pixels 0 to 7 give the
         ' even index and pixels 8 to 16 the next odd one, because CInt(True) is -1 and subtracting
@@ -487,7 +487,7 @@ Partial Public Class MMLED
                 Select Case y
                     Case 0, 1
                         Octave = 6
-                    Case 3 To 8
+                    Case 2 To 8
                         Octave = 5
                     Case 9 To 15
                         Octave = 4
