@@ -173,44 +173,90 @@ Partial Public Class MMLED
 
     Private Sub mnuEditTrillo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditTrillo.Click
         'トリル
+        Ornament(Function(Notes, U, D) String.Concat(Enumerable.Repeat(Notes(0) & U, 4)))
     End Sub
 
     Private Sub mnuEditMordente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditMordente.Click
         'モルデント
-
+        Ornament(Function(Notes, U, D) Notes(0) & D & Notes(0))
     End Sub
 
     Private Sub mnuEditPralltriller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditPralltriller.Click
         'プラルトリラー(前打音付きトリル)
-
+        Ornament(Function(Notes, U, D) Notes(0) & U & Notes(0))
     End Sub
 
     Private Sub mnuEditGruppetto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditGruppetto.Click
         'グルッペット
-
+        Ornament(Function(Notes, U, D) U & Notes(0) & D & Notes(0))
     End Sub
 
 
     Private Sub mnuEditArpeggio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditArpeggio.Click
         'アルペジオ
-
+        Ornament(Function(Notes, U, D) String.Concat(Notes))
     End Sub
 
     Private Sub mnuEditGlissando_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditGlissando.Click
-        'グリッサンド
-
+        'グリッサンド ... 最初の音から最後の音まで幹音で
+        Ornament(Function(Notes, U, D) String.Concat(Semitones(Notes(0).Substring(0, 1), Notes.Last.Substring(0, 1)).Where(Function(N) N.Length = 1)))
     End Sub
 
 
     Private Sub mnuEditPortamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditPortamento.Click
-        'ポルタメント
-
+        'ポルタメント ... 最初の音から最後の音まで半音ずつ
+        Ornament(Function(Notes, U, D) String.Concat(Semitones(Notes(0), Notes.Last)))
     End Sub
 
     Private Sub mnuEditTremolo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditTremolo.Click
         'トレモロ
-
+        Ornament(Function(Notes, U, D) String.Concat(Enumerable.Repeat(Notes(0), 8)))
     End Sub
+
+    Private Sub Ornament(ByVal Make As Func(Of String(), String, String, String))
+        '選択した音を、その音長一つ分の連符 {…} に置き換える
+        Dim idx As Integer = tabChannel.SelectedIndex
+        Dim R As RichTextBox = CType(tabChannel.SelectedTab.Controls("rtfMML" & idx.ToString("00")), RichTextBox)
+
+        ' The notes are everything before the first digit or dot, and the rest is the length. With
+        ' no note selected nothing happens.
+        Dim st As Integer = R.SelectionStart
+        Dim t As String = R.SelectedText.ToUpper()
+        Dim Cut As Integer = t.IndexOfAny("0123456789.".ToCharArray())
+        If Cut < 0 Then Cut = t.Length
+        Dim Notes() As String = System.Text.RegularExpressions.Regex.Matches(t.Substring(0, Cut), "[A-G][+#-]?") _
+            .Cast(Of System.Text.RegularExpressions.Match).Select(Function(M) M.Value).ToArray()
+        If Notes.Length = 0 Then Return
+
+        ' 最初の音の一つ上と一つ下の幹音。オクターブを越えないよう、Bの上はB+、Cの下はC-と書く
+        Dim Scale() As String = NoteCharSharp.Where(Function(N) N.Length = 1).ToArray()
+        Dim i As Integer = Array.IndexOf(Scale, Notes(0).Substring(0, 1))
+        Dim U As String = If(i = 6, "B+", Scale(i + 1))
+        Dim D As String = If(i = 0, "C-", Scale(i - 1))
+
+        R.Text = R.Text.Remove(st, t.Length)
+        Dim tt As String = "{" & Make(Notes, U, D) & "}" & t.Substring(Cut)
+        R.Text = R.Text.Insert(st, tt)
+        '選択領域末端にカーソル移動
+        R.SelectionStart = st + tt.Length
+        DispMML(R)
+    End Sub
+
+    Private Function Semitones(ByVal First As String, ByVal Last As String) As List(Of String)
+        ' First から Last まで半音ずつ、上りも下りも NoteCharSharp の音名で
+        Dim Names As New List(Of String)
+        Dim a As Integer = Semitone(First)
+        Dim b As Integer = Semitone(Last)
+        For k As Integer = a To b Step If(b < a, -1, 1)
+            Names.Add(NoteCharSharp(k))
+        Next
+        Return Names
+    End Function
+
+    Private Function Semitone(ByVal Note As String) As Integer
+        ' "+" と "#" は半音上げ、"-" は半音下げ
+        Return (Array.IndexOf(NoteCharSharp, Note.Substring(0, 1)) + If(Note.Length = 1, 0, If(Note.EndsWith("-"), -1, 1)) + 12) Mod 12
+    End Function
 
     Private Sub DispMML(ByVal R As RichTextBox)
         Dim S As String
