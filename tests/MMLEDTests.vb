@@ -3,15 +3,6 @@ Imports System.Reflection
 Public Class MMLEDTests
     Private Const Header As String = "T120O5Q7@V112L4"
 
-    ''' <summary>Opens the editor as the program does: showing the form runs its Load.</summary>
-    Private Shared Function Open() As MMLED.MMLED
-        Dim Ready As String = OutFile
-        Dim F As New MMLED.MMLED
-        F.Show()
-        Application.DoEvents()
-        Return F
-    End Function
-
     ''' <summary>Delivers an event to a control the way Windows Forms does, through its On… method.</summary>
     Private Shared Sub Raise(ByVal Target As Object, ByVal Method As String, ByVal Args As EventArgs)
         Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})

@@ -40,6 +40,15 @@ Public Module Midi
         Return Lines().Skip(From).Select(Function(L) L.Split(" "c)(1)).ToArray()
     End Function
 
+    ''' <summary>Opens the editor as the program does: showing the form runs its Load.</summary>
+    Public Function Open() As MMLED.MMLED
+        Dim Ready As String = OutFile
+        Dim F As New MMLED.MMLED
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
     Public Function NewPlayer() As Squid.MML
         Dim Ready As String = OutFile
         Dim P As New Squid.MML

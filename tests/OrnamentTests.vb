@@ -1,11 +1,4 @@
 Public Class OrnamentTests
-    Private Shared Function Open() As MMLED.MMLED
-        Dim Ready As String = OutFile
-        Dim F As New MMLED.MMLED
-        F.Show()
-        Return F
-    End Function
-
     <Theory>
     <InlineData("mnuEditTrillo", "C+8.", "{C+DC+DC+DC+D}8.")>
     <InlineData("mnuEditMordente", "C4", "{CC-C}4")>
