@@ -28,8 +28,8 @@ Public Module Midi
     End Function
 
     ''' <summary>The messages after From, once Count of them are there (or 5 s have passed), then
-    ''' after a quiet 100 ms, so that extra messages show up too.</summary>
-    Public Function Sent(ByVal From As Integer, ByVal Count As Integer) As String()
+    ''' after a quiet 100 ms, so that extra messages show up too. Column 0 gives their times.</summary>
+    Public Function Sent(ByVal From As Integer, ByVal Count As Integer, Optional ByVal Column As Integer = 1) As String()
         Dim Until As Date = Date.Now.AddSeconds(5)
         While Lines().Length - From < Count AndAlso Date.Now < Until
             Thread.Sleep(20)
@@ -37,7 +37,7 @@ Public Module Midi
         Thread.Sleep(100)
         ' A worker counts as busy until its completion reaches the message loop.
         Application.DoEvents()
-        Return Lines().Skip(From).Select(Function(L) L.Split(" "c)(1)).ToArray()
+        Return Lines().Skip(From).Select(Function(L) L.Split(" "c)(Column)).ToArray()
     End Function
 
     ''' <summary>Opens the editor as the program does: showing the form runs its Load.</summary>

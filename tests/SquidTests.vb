@@ -66,10 +66,12 @@ Public Class SquidTests
         P.Channel = 1
         P.ChordChannel1 = 12
         Dim From As Integer = Mark()
-        P.Play("@40L64[Cm](CE>C)", Err)
+        P.Play("@40L64[Cm](CE>C)[C9](D-E+)", Err)
         Assert.Equal({"0028C1", "0028CC", "0028C4", "0028C5", "0028C6", "0028C7",
                       "703C9C", "703F94", "704395", "703C8C", "703F84", "704385",
-                      "703C9C", "704094", "704895", "703C8C", "704084", "704885"}, Sent(From, 18))
+                      "703C9C", "704094", "704895", "703C8C", "704084", "704885",
+                      "703C9C", "704094", "704395", "704696", "704A97", "703C8C", "704084", "704385", "704686", "704A87",
+                      "703D9C", "704194", "703D8C", "704184"}, Sent(From, 32))
     End Sub
 
     <Fact>
@@ -79,6 +81,18 @@ Public Class SquidTests
         Dim From As Integer = Mark()
         P.Play("{C+DE-}8", Err)
         Assert.Equal({"703D90", "703D80", "703E90", "703E80", "703F90", "703F80"}, Sent(From, 6))
+    End Sub
+
+    <Fact>
+    Public Sub TempoSetsTheDefaultLength()
+        Dim P As MML = NewPlayer()
+        Dim Err As Integer
+        Dim From As Integer = Mark()
+        P.Play("CT120C", Err)
+        Dim At() As Integer = Sent(From, 4, 0).Select(Function(T) Integer.Parse(T)).ToArray()
+        ' With Q7 a quarter sounds 219 ms at tempo 240 and 437 ms at tempo 120.
+        Assert.InRange(At(1) - At(0), 200, 300)
+        Assert.InRange(At(3) - At(2), 420, 520)
     End Sub
 
     <Fact>

@@ -64,8 +64,8 @@ Public Class MML
          "0,3,7,10", _
          "0,4,8,10", _
          "0,3,6,10", _
-         "0,4,7,10,13", _
-         "0,3,7,10,13", _
+         "0,4,7,10,14", _
+         "0,3,7,10,14", _
          "0,3,6,9", _
          "0,5,7", _
          "1,5,8", _
@@ -272,13 +272,14 @@ Public Class MML
             Return TempoValue
         End Get
         Set(ByVal Value As Integer)
-            ' Speed is updated together with the tempo: 60 gives 1000 ms and 240 gives 250 ms per
-            ' quarter.
+            ' Speed and the default length LengG, a quarter note, are updated together with the
+            ' tempo: 60 gives 1000 ms and 240 gives 250 ms per quarter.
             If Value >= KEY_NUM And Value <= 240 Then
                 TempoValue = Value
                 ' Speed is milliseconds per quarter note, so 60000 / 120 = 500. Integer assignment
                 ' rounds the result.
                 Speed = 60000 / TempoValue
+                LengG = Speed
             End If
         End Set
     End Property
@@ -597,7 +598,7 @@ Public Class MML
             Return False
         Else
             For i As Integer = 0 To MML.Length - 1
-                If MML(i).Channel < 0 Or MML(i).MML.Length = 0 OrElse bgwPlay(MML(i).Channel).IsBusy = True Then
+                If MML(i).Channel < 0 Or MML(i).Channel > 15 Or MML(i).MML.Length = 0 OrElse bgwPlay(MML(i).Channel).IsBusy = True Then
                     Return False
                 End If
             Next
@@ -1012,6 +1013,9 @@ Public Class MML
                                 Pointer += StrNumber.Length
                                 Flag = True
                                 Tempo = Number
+                                ' The default length keeps its note value, so after L8 it is
+                                ' still an eighth at the new tempo.
+                                LengG = LengG * (60000 / Tempo) / Speed
                                 Speed = 60000 / Tempo
                             End If
                         End If
@@ -1423,15 +1427,15 @@ Public Class MML
                             I += 1
                             Select Case StrTargetChar
                                 Case "A" To "G"
+                                    ArrChord(J) = Array.IndexOf(ScaleChar, StrTargetChar)
                                     If I < ToneName.Length Then
                                         If "#+-".IndexOf(ToneName.Substring(I, 1)) >= 0 Then
-                                            ' ScaleChar spells sharps with "+", so "#" is
-                                            ' normalized before the lookup.
-                                            StrTargetChar += ToneName.Substring(I, 1).Replace("#", "+")
+                                            ' An accidental moves the letter by a semitone, so E+
+                                            ' is F and C- is the B below.
+                                            ArrChord(J) += If(ToneName.Substring(I, 1) = "-", -1, 1)
                                             I += 1
                                         End If
                                     End If
-                                    ArrChord(J) = Array.IndexOf(ScaleChar, StrTargetChar)
                                     J += 1
                                 Case "<"
                                     For k As Integer = J To 4
