@@ -94,9 +94,11 @@ Public Class MMLEDTests
             F.btnChange.PerformClick()
             Assert.True(F.picKeyboard.Visible And Not F.pnlFiveLines.Visible)
 
-            F.rtfMML00.Text = ""
+            F.rtfMML00.Text = "CE"
+            F.rtfMML00.Select(1, 0)
             Raise(F.tabC.Controls(1), "OnClick", EventArgs.Empty)
-            Assert.Equal("[Cm]", F.rtfMML00.Text)
+            Raise(F.tabC.Controls(0), "OnClick", EventArgs.Empty)
+            Assert.Equal("C[Cm][C]E", F.rtfMML00.Text)
         End Using
     End Sub
 
@@ -133,6 +135,25 @@ Public Class MMLEDTests
             Assert.EndsWith("<C", F.rtfMML00.Text)
             F.btnFlat.PerformClick()
             Assert.EndsWith("<B", F.rtfMML00.Text)
+            F.btnDoubleSharp.PerformClick()
+            Assert.EndsWith("<C+", F.rtfMML00.Text)
+            ' Outside both staves nothing is written.
+            Click(F.pnlInput, 300, 44, "OnMouseUp")
+            Assert.EndsWith("<C+", F.rtfMML00.Text)
+
+            ' Notes and marks entered inside the text leave the caret after them.
+            F.rtfMML00.Text = "CE"
+            F.rtfMML00.Select(1, 0)
+            Click(F.pnlInput, 500, 30, "OnMouseUp")
+            Click(F.pnlInput, 500, 30, "OnMouseUp")
+            F.btnSharp.PerformClick()
+            F.btnSharp.PerformClick()
+            Assert.Equal("CCDE", F.rtfMML00.Text)
+            F.rtfMML00.Text = "CD++E"
+            F.rtfMML00.Select(4, 0)
+            F.btnNatural.PerformClick()
+            F.btnNatural.PerformClick()
+            Assert.Equal("CDE", F.rtfMML00.Text)
         End Using
     End Sub
 

@@ -329,11 +329,11 @@ Partial Public Class MMLED
         If PlayFlag = False Then
             cp = rtf.SelectionStart
             rtf.Text = rtf.Text.Insert(cp, "[" & lblChord.Text & "]")
-            ' Assigning Text moves the caret, so it is put back after the closing bracket: the
-            ' label text plus two brackets. For example, "CEG" inserted at 5 leaves the caret at
-            ' 10.
-            rtf.SelectionStart = cp + lblChord.Text.Length + 2
             DispMML(rtf)
+            ' Assigning Text and DispMML move the caret, so it is put back after the closing
+            ' bracket: the label text plus two brackets. For example, "CEG" inserted at 5 leaves
+            ' the caret at 10.
+            rtf.SelectionStart = cp + lblChord.Text.Length + 2
         End If
 
     End Sub
@@ -516,6 +516,10 @@ Partial Public Class MMLED
                     Case Else
                         Octave = 1
                 End Select
+
+            Case Else
+                ' Outside both staves there is no note to write.
+                Exit Sub
         End Select
 
         ' オクターブが変わるときはオクターブ指定を付ける
@@ -552,8 +556,11 @@ Partial Public Class MMLED
         rtf = DirectCast(tabChannel.SelectedTab.Controls("rtfMML" & ch.ToString("00")), RichTextBox)
 
         If PlayFlag = False Then
-            rtf.Text = rtf.Text.Insert(rtf.SelectionStart, Temp)
+            Dim cp As Integer = rtf.SelectionStart
+            rtf.Text = rtf.Text.Insert(cp, Temp)
             DispMML(rtf)
+            ' DispMML leaves the caret at the end, so it is put back after the new note.
+            rtf.SelectionStart = cp + Temp.Length
         End If
 
     End Sub
@@ -614,6 +621,7 @@ Partial Public Class MMLED
 
                 ' 全体の編集内容を再表示
                 DispMML(rtf)
+                rtf.SelectionStart = cp
             End If
         End If
 
@@ -675,9 +683,10 @@ Partial Public Class MMLED
                 Case "A" To "G"
                     ' シフト＋装飾
                     ch = Array.IndexOf(NoteCharSharp, st) + increment + V
-                    ' Keeps ch inside 0 to 11 so it can index the 12-entry name tables.
-                    If ch < 0 Then ch = 11
-                    If 11 < ch Then ch = 0
+                    ' Wraps ch around into 0 to 11 so it can index the 12-entry name tables: B
+                    ' raised twice is C+ and C lowered twice is B-.
+                    If ch < 0 Then ch += 12
+                    If 11 < ch Then ch -= 12
 
                     ' The spelling follows the key chosen last, not the mark that was on the note.
                     If SharpMode Then
@@ -689,10 +698,11 @@ Partial Public Class MMLED
                     ' 古いものを消して、新しい音程文字を入れる
                     rtf.Text = rtf.Text.Remove(cp, Offset)
                     rtf.Text = rtf.Text.Insert(cp, st)
-                    rtf.SelectionStart = cp + Offset
 
                     ' 全体の編集内容を再表示
                     DispMML(rtf)
+                    ' DispMML leaves the caret at the end, so it is put back after the new note.
+                    rtf.SelectionStart = cp + st.Length
 
             End Select
         End If
