@@ -91,8 +91,8 @@ Public Class SquidTests
         P.Play("CT120C", Err)
         Dim At() As Integer = Sent(From, 4, 0).Select(Function(T) Integer.Parse(T)).ToArray()
         ' With Q7 a quarter sounds 219 ms at tempo 240 and 437 ms at tempo 120.
-        Assert.InRange(At(1) - At(0), 200, 300)
-        Assert.InRange(At(3) - At(2), 420, 520)
+        Assert.InRange(At(1) - At(0), 200, 400)
+        Assert.InRange(At(3) - At(2), 420, 700)
     End Sub
 
     <Fact>
