@@ -33,7 +33,7 @@ Partial Public Class MMLED
             MessageBox.Show("テンポは整数で指定して下さい！", "ＭＭＬエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' Focus goes back to the box so the value can be corrected.
             txtTempo.Focus()
-        ElseIf Tempo < KEY_NUM Or Tempo > 240 Then
+        ElseIf Tempo < 60 Or Tempo > 240 Then
             MessageBox.Show("テンポは 60 ～ 240 で指定して下さい！", "ＭＭＬエラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtTempo.Focus()
         Else
@@ -72,33 +72,33 @@ Partial Public Class MMLED
     '鍵盤
     Private Sub picKeyboard_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picKeyboard.MouseUp
         Dim C As New Point(e.X, e.Y)
-        Dim ToneNo As Integer = 0
-        For LoopCnt As Integer = 0 To 59
+        Dim KeyNo As Integer = 0
+        For LoopCnt As Integer = 0 To KEY_NUM - 1
             If Me.Pos(LoopCnt).Contains(C) Then
-                ToneNo = LoopCnt
+                KeyNo = LoopCnt
                 Exit For
             End If
         Next
         ' Pos holds 60 key rectangles and the first one containing the click wins; if none does,
         ' index 0 is used. The table entry is a hex string, and the value decoded from it carries
         ' both the octave and the semitone.
-        ToneNo = Convert.ToInt32(Me.ToneNo(ToneNo), 16)
-        Dim Onpu As String = NoteCharSharp(ToneNo Mod 12)
+        KeyNo = Convert.ToInt32(Me.ToneNo(KeyNo), 16)
+        Dim Onpu As String = NoteCharSharp(KeyNo Mod 12)
         Dim Octave As String = ""
         ' After the semitone is taken, integer division by 12 leaves the octave, e.g. a decoded 50
         ' gives semitone 2 and octave 4.
-        ToneNo \= 12
-        If ToneNo <> Player.Octave Then
+        KeyNo \= 12
+        If KeyNo <> Player.Octave Then
             ' A one-octave step is written as ">" or "<"; a bigger jump is written as an absolute
             ' O command, e.g. octave 4 to 6 writes "O6".
-            If Math.Abs(ToneNo - Player.Octave) > 1 Then
-                Octave = "O" & ToneNo.ToString
-            ElseIf ToneNo > Player.Octave Then
+            If Math.Abs(KeyNo - Player.Octave) > 1 Then
+                Octave = "O" & KeyNo.ToString
+            ElseIf KeyNo > Player.Octave Then
                 Octave = ">"
             Else
                 Octave = "<"
             End If
-            Player.Octave = ToneNo
+            Player.Octave = KeyNo
             ' PlayFlag stays True while the bar moves, so any handler that checks it skips
             ' inserting text for this change.
             PlayFlag = True

@@ -25,8 +25,8 @@ Partial Public Class MMLED
 
         ' 鍵盤：O3 から O7 まで、白鍵35枚(幅30)と黒鍵25枚。黒鍵は白鍵に重なるので先に並べ、
         ' picKeyboard_MouseUp が最初に見つけた方を取るようにする
-        ReDim Pos(59)
-        ReDim ToneNo(59)
+        ReDim Pos(KEY_NUM - 1)
+        ReDim ToneNo(KEY_NUM - 1)
         Dim White As Integer = 0
         Dim Black As Integer = 0
         For Key As Integer = 3 * 12 To 7 * 12 + 11
@@ -68,7 +68,7 @@ Partial Public Class MMLED
             lblChord(i).TextAlign = ContentAlignment.MiddleCenter
             lblChord(i).SetBounds(6 + (n Mod 15) * 68, 8 + (n \ 15) * 36, 64, 30)
             lblChord(i).ForeColor = Color.White
-            lblChord(i).BackColor = Color.FromArgb(KEY_NUM, KEY_NUM, KEY_NUM)
+            lblChord(i).BackColor = Color.FromArgb(60, 60, 60)
             AddHandler lblChord(i).Click, AddressOf ChordLabel_Click
             AddHandler lblChord(i).MouseEnter, AddressOf ChordLabel_MouseEnter
             AddHandler lblChord(i).MouseLeave, AddressOf ChordLabel_MouseLeave

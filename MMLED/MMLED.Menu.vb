@@ -26,7 +26,7 @@ Partial Public Class MMLED
             Player.Tempo = idx
         Else
             ' A tempo that does not parse falls back to 60, and the box is reset to match.
-            Player.Tempo = KEY_NUM
+            Player.Tempo = 60
             txtTempo.Text = "60"
         End If
 

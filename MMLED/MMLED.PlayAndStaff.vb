@@ -360,9 +360,7 @@ Partial Public Class MMLED
         Dim lblChord As Label
 
         lblChord = DirectCast(sender, Label)
-        ' Restores the grey RGB(60, 60, 60) built from KEY_NUM, so changing KEY_NUM also changes
-        ' this colour.
-        lblChord.BackColor = Color.FromArgb(KEY_NUM, KEY_NUM, KEY_NUM)
+        lblChord.BackColor = Color.FromArgb(60, 60, 60)
 
     End Sub
 

@@ -40,7 +40,7 @@ Partial Class MMLED
         Me.picTempo = New System.Windows.Forms.PictureBox
         Me.lblTempoTitle = New System.Windows.Forms.Label
         Me.lblOctaveTitle = New System.Windows.Forms.Label
-        Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuEdit = New System.Windows.Forms.ToolStripMenuItem
         Me.lblOctave = New System.Windows.Forms.Label
         Me.barOctave = New System.Windows.Forms.TrackBar
         Me.mnuMML = New System.Windows.Forms.MenuStrip
@@ -145,7 +145,7 @@ Partial Class MMLED
         Me.chkChord09 = New System.Windows.Forms.CheckBox
         Me.chkChord08 = New System.Windows.Forms.CheckBox
         Me.btnNew = New System.Windows.Forms.Button
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.grpTie = New System.Windows.Forms.GroupBox
         Me.btnTie = New System.Windows.Forms.Button
         Me.pnlFiveLines = New System.Windows.Forms.Panel
         Me.btnDoubleFlat = New System.Windows.Forms.Button
@@ -205,7 +205,7 @@ Partial Class MMLED
         Me.tabCH15.SuspendLayout()
         Me.grpNote.SuspendLayout()
         Me.grpChord.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
+        Me.grpTie.SuspendLayout()
         Me.pnlFiveLines.SuspendLayout()
         Me.pnlInput.SuspendLayout()
         CType(Me.picUsedKey, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -527,13 +527,13 @@ Partial Class MMLED
         Me.lblOctaveTitle.Text = "OCTAVE"
         Me.lblOctaveTitle.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'EditToolStripMenuItem
+        'mnuEdit
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuEditStaccato, Me.mnuEditStaccatissimo, Me.mnuEditLine1, Me.mnuEditTrillo, Me.mnuEditMordente, Me.mnuEditPralltriller, Me.mnuEditGruppetto, Me.mnuEditArpeggio, Me.mnuEditGlissando, Me.mnuEditPortamento, Me.mnuEditTremolo})
-        Me.EditToolStripMenuItem.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
-        Me.EditToolStripMenuItem.Size = New System.Drawing.Size(40, 20)
-        Me.EditToolStripMenuItem.Text = "&Edit"
+        Me.mnuEdit.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuEditStaccato, Me.mnuEditStaccatissimo, Me.mnuEditLine1, Me.mnuEditTrillo, Me.mnuEditMordente, Me.mnuEditPralltriller, Me.mnuEditGruppetto, Me.mnuEditArpeggio, Me.mnuEditGlissando, Me.mnuEditPortamento, Me.mnuEditTremolo})
+        Me.mnuEdit.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.mnuEdit.Name = "mnuEdit"
+        Me.mnuEdit.Size = New System.Drawing.Size(40, 20)
+        Me.mnuEdit.Text = "&Edit"
         '
         'lblOctave
         '
@@ -560,7 +560,7 @@ Partial Class MMLED
         'mnuMML
         '
         Me.mnuMML.Font = New System.Drawing.Font("ＭＳ 明朝", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.mnuMML.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.EditToolStripMenuItem})
+        Me.mnuMML.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuFile, Me.mnuEdit})
         Me.mnuMML.Location = New System.Drawing.Point(0, 0)
         Me.mnuMML.Name = "mnuMML"
         Me.mnuMML.Size = New System.Drawing.Size(1077, 24)
@@ -911,7 +911,7 @@ Partial Class MMLED
         Me.lblGateStepTitle.Location = New System.Drawing.Point(511, 103)
         Me.lblGateStepTitle.Name = "lblGateStepTitle"
         Me.lblGateStepTitle.Size = New System.Drawing.Size(85, 27)
-        Me.lblGateStepTitle.TabIndex = KEY_NUM
+        Me.lblGateStepTitle.TabIndex = 60
         Me.lblGateStepTitle.Text = "GATE/STEP"
         Me.lblGateStepTitle.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -1728,16 +1728,16 @@ Partial Class MMLED
         Me.btnNew.Text = "New Score"
         Me.btnNew.UseVisualStyleBackColor = True
         '
-        'GroupBox1
+        'grpTie
         '
-        Me.GroupBox1.Controls.Add(Me.btnTie)
-        Me.GroupBox1.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox1.Location = New System.Drawing.Point(1009, 136)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(52, 93)
-        Me.GroupBox1.TabIndex = 96
-        Me.GroupBox1.TabStop = False
-        Me.GroupBox1.Text = "TIE"
+        Me.grpTie.Controls.Add(Me.btnTie)
+        Me.grpTie.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpTie.Location = New System.Drawing.Point(1009, 136)
+        Me.grpTie.Name = "grpTie"
+        Me.grpTie.Size = New System.Drawing.Size(52, 93)
+        Me.grpTie.TabIndex = 96
+        Me.grpTie.TabStop = False
+        Me.grpTie.Text = "TIE"
         '
         'btnTie
         '
@@ -1970,7 +1970,7 @@ Partial Class MMLED
         Me.Controls.Add(Me.lblGateStepTitle)
         Me.Controls.Add(Me.pnlFiveLines)
         Me.Controls.Add(Me.grpIndividualNote)
-        Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.grpTie)
         Me.Controls.Add(Me.picBallB)
         Me.Controls.Add(Me.picBallW)
         Me.Controls.Add(Me.btnNew)
@@ -2046,7 +2046,7 @@ Partial Class MMLED
         Me.grpNote.PerformLayout()
         Me.grpChord.ResumeLayout(False)
         Me.grpChord.PerformLayout()
-        Me.GroupBox1.ResumeLayout(False)
+        Me.grpTie.ResumeLayout(False)
         Me.pnlFiveLines.ResumeLayout(False)
         Me.pnlInput.ResumeLayout(False)
         CType(Me.picUsedKey, System.ComponentModel.ISupportInitialize).EndInit()

@@ -49,7 +49,7 @@ Partial Public Class MMLED
     Friend WithEvents picTempo As System.Windows.Forms.PictureBox
     Friend WithEvents lblTempoTitle As System.Windows.Forms.Label
     Friend WithEvents lblOctaveTitle As System.Windows.Forms.Label
-    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lblOctave As System.Windows.Forms.Label
     ''' <summary>
     ''' A TrackBar rejects a Value outside Minimum to Maximum with ArgumentOutOfRangeException. An
@@ -105,7 +105,7 @@ Partial Public Class MMLED
     Friend WithEvents chkChord09 As System.Windows.Forms.CheckBox
     Friend WithEvents chkChord08 As System.Windows.Forms.CheckBox
     Friend WithEvents btnNew As System.Windows.Forms.Button
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grpTie As System.Windows.Forms.GroupBox
     Friend WithEvents btnTie As System.Windows.Forms.Button
     Friend WithEvents pnlFiveLines As System.Windows.Forms.Panel
     Friend WithEvents pnlInput As System.Windows.Forms.Panel
@@ -148,10 +148,10 @@ Partial Public Class MMLED
     '*** 音色リスト *************************************
     ' 音色名
     Private Tone() As String
-    ' 音色項目位置および幅
+    ' 鍵盤の各鍵の位置および幅
     Private Pos() As Rectangle
 
-    ' 音色番号列
+    ' 各鍵のキー番号(16進)
     Private ToneNo() As String
 
     ' 演奏フラグ

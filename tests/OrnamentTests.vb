@@ -12,7 +12,7 @@ Public Class OrnamentTests
         Using F As MMLED.MMLED = Open()
             F.rtfMML00.Text = "R" & Selected & "R"
             F.rtfMML00.Select(1, Selected.Length)
-            F.EditToolStripMenuItem.DropDownItems(Item).PerformClick()
+            F.mnuEdit.DropDownItems(Item).PerformClick()
             Assert.Equal("R" & Written & "R", F.rtfMML00.Text)
         End Using
     End Sub
