@@ -37,8 +37,6 @@ Public Class MML
     Private Speed As Integer = 1000
     Private LengG As Integer = 1000
     Private LengI As Integer = 1000
-    Private ToneNo(KEY_NUM - 1) As String
-    Private ErrMes As String = ""
     ''' <summary>
     ''' Pairs a tune with the MIDI channel it is meant for.
     ''' </summary>
@@ -274,7 +272,7 @@ Public Class MML
         Set(ByVal Value As Integer)
             ' Speed and the default length LengG, a quarter note, are updated together with the
             ' tempo: 60 gives 1000 ms and 240 gives 250 ms per quarter.
-            If Value >= KEY_NUM And Value <= 240 Then
+            If Value >= 60 And Value <= 240 Then
                 TempoValue = Value
                 ' Speed is milliseconds per quarter note, so 60000 / 120 = 500. Integer assignment
                 ' rounds the result.
@@ -560,7 +558,6 @@ Public Class MML
             ErrorNumber = 2
             Return False
         Else
-            ErrMes = ""
             Try
                 bgwPlay(Channel).RunWorkerAsync(MML)
                 ErrorNumber = 0
@@ -768,9 +765,8 @@ Public Class MML
             Dim Flag As Boolean
             While Pointer < MML.Length
                 ' Cancellation is checked only once per token, so a note or rest that is already
-                ' sleeping finishes before the tune stops. The hex channel text is turned back
-                ' into the worker index here.
-                If bgwPlay(Convert.ToInt32(Channel, 16)).CancellationPending = True Then
+                ' sleeping finishes before the tune stops.
+                If bgwPlay(Worker).CancellationPending = True Then
                     Exit Sub
                 End If
                 Flag = False 'フラグ初期化
@@ -1487,7 +1483,6 @@ Public Class MML
         Dim Len As Integer = 0
         Dim TmpCode As String
         Dim StrNumber As String = ""
-        Dim Flag As Boolean = False 'フラグ初期化
         While Ptr + Len < MML.Length
             TmpCode = MML.Substring(Ptr + Len, 1)
             Select Case TmpCode
