@@ -389,7 +389,7 @@ Partial Public Class MMLED
         y = e.Y
 
         ' キーボードの範囲にクリックしたかどうか
-        If y > 9 And y < 232 Then
+        If y > 9 And y < 230 And x < 704 Then
             ' クリックされた要素座標に変換
             x \= 88
             ' Columns are 88 pixels wide and rows 110 pixels tall, starting at y = 10. For example

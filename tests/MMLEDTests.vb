@@ -117,6 +117,13 @@ Public Class MMLEDTests
             F.btnKeys.PerformClick()
             Click(F.picKeys, 88 + 40, 10 + 50, "OnMouseDown")
             Assert.False(F.pnlKeys.Visible)
+            ' Below the rows and in the last pixel column: the panel hides, the key stays.
+            F.btnKeys.PerformClick()
+            Click(F.picKeys, 100, 230, "OnMouseDown")
+            Assert.False(F.pnlKeys.Visible)
+            F.btnKeys.PerformClick()
+            Click(F.picKeys, 704, 50, "OnMouseDown")
+            Assert.False(F.pnlKeys.Visible)
             Click(F.pnlInput, 200, 44, "OnMouseUp")
             Click(F.pnlInput, 200, 20, "OnMouseUp")
             Click(F.pnlInput, 500, 30, "OnMouseUp")
